@@ -83,7 +83,7 @@ Partial Public Class EMR_PostponeSurgerySchedule
             Dim slno As String = ""
 
             strptno = paramData("slno").Trim()
-            strRemarks = paramData("Remarks").Trim().Replace("'", "''")
+            strRemarks = paramData("Remarks").Trim()
 
             Dim pDate As Date = New Date()
             _genFun.ConvertToDate(paramData("RequestDate"), pDate, "dd/MM/yyyy hh:mm tt")
@@ -258,8 +258,8 @@ Partial Public Class EMR_PostponeSurgerySchedule
                 SurgeryList.HeaderRow.TableSection = TableRowSection.TableHeader
 
                 If Request("Module") = "NS" Then
-                    SurgeryList.Columns(8).Visible = False
-                    SurgeryList.Columns(9).Visible = True
+                    SurgeryList.Columns(9).Visible = False
+                    SurgeryList.Columns(10).Visible = True
                 End If
             End If
         Catch ex As Exception
