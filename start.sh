@@ -20,7 +20,8 @@ lib=node_modules
 web=$root/web
 mkdir -p "$web/jqueryui/js" "$web/jqueryui/css/cupertino" "$web/CSS" "$web/images"
 cp $lib/jquery/dist/jquery.min.js $lib/jquery-ui/dist/jquery-ui.min.js $lib/datatables/media/js/jquery.dataTables.min.js "$web/jqueryui/js/"
-cp $lib/jquery-datetimepicker/build/jquery.datetimepicker.full.min.js "$web/jqueryui/js/jquery.datetimepicker.js"
+for js in php-date-formatter/js/php-date-formatter.min.js jquery-mousewheel/jquery.mousewheel.min.js \
+          jquery-datetimepicker/build/jquery.datetimepicker.min.js; do cat $lib/$js; echo ';'; done >"$web/jqueryui/js/jquery.datetimepicker.js"
 sed -n 's|^require("\./\(src/core/.*\.js\)");$|\1|p' $lib/datejs/index.js | (cd $lib/datejs && xargs cat) > "$web/jqueryui/js/date.js"
 cp $lib/jquery-ui/dist/themes/cupertino/jquery-ui.min.css "$web/jqueryui/css/cupertino/jquery-ui-1.10.0.custom.css"
 cp -r $lib/jquery-ui/dist/themes/cupertino/images "$web/jqueryui/css/cupertino/"
@@ -58,8 +59,8 @@ http {
     server {
         listen 127.0.0.1:$PORT;
         root $web;
-        location ~ \.aspx(/|\$) {
-            fastcgi_split_path_info ^(.+\.aspx)(/.*)\$;
+        location ~ \.(aspx|axd)(/|\$) {
+            fastcgi_split_path_info ^(.+\.(?:aspx|axd))(/.*)\$;
             include /etc/nginx/fastcgi_params;
             fastcgi_param PATH_INFO \$fastcgi_path_info;
             fastcgi_param SCRIPT_FILENAME \$document_root\$fastcgi_script_name;

@@ -199,6 +199,7 @@ Partial Public Class EMR_PostponeSurgerySchedule
             Else
                 strSQL.AppendLine("<div style='text-align:center;' class='cssNoContent'>No results found..</div>")
                 SurgeryList.EmptyDataText = strSQL.ToString
+                SurgeryList.DataSource = dt
                 SurgeryList.DataBind()
                 RunScript("scrolltbl();", True)
                 RunScript("scrolltbl();")
