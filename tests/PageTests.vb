@@ -6,6 +6,7 @@ Public Class PageTests
         Dim html As String = Site.SignedIn("DR01", "?Module=OT&FormCode=SN01").Html
         Assert.Contains("Postpone Surgery Schedule", html)
         Assert.Contains("DivSelHeader LGBorder", html)
+        Assert.Matches("id=""chkDate"" type=""checkbox"" checked=""checked""[^>]*/>[\s\S]*id=""CurDate""[^>]*value=""" & Today & """", html)
         Assert.Contains(">St. Mary General Hospital</h1>", html)
         Assert.Contains("12 Hill Road<br/>Park Street", html)
         Assert.Contains("<thead>", html)
@@ -34,23 +35,18 @@ Public Class PageTests
     End Sub
 
     <Fact>
-    Public Sub Search_ByShortPatientNumberOnAnyDay()
+    Public Sub Search_ByShortPatientNumberOnAnyDayOrByDay()
         Dim page As Site = Site.SignedIn("DR01", "?Module=OT")
-        Dim answer As String = page.AsyncPostBack("btnSearch", New Dictionary(Of String, String) From {
+        Dim byPatient As String = page.AsyncPostBack("btnSearch", New Dictionary(Of String, String) From {
             {"__EVENTTARGET", "btnSearch"}, {"txtPatientID", "1001"}, {"chkDate", Nothing}, {"hidDate", ""}})
-        Assert.Contains("value=""0000001001""", answer)
-        Assert.Equal(2, Regex.Matches(answer, "<span id=""spnstatus"">").Count)
-        Assert.Equal(2, Regex.Matches(answer, "<span>0000001001</span>").Count)
-        Assert.Contains("scrolltbl();", answer)
-    End Sub
-
-    <Fact>
-    Public Sub Search_OnADayWithoutBookings_SaysNoResults()
-        Dim page As Site = Site.SignedIn("DR01", "?Module=OT")
-        Dim answer As String = page.AsyncPostBack("btnSearch", New Dictionary(Of String, String) From {
+        Assert.Contains("value=""0000001001""", byPatient)
+        Assert.Equal(2, Regex.Matches(byPatient, "<span id=""spnstatus"">").Count)
+        Assert.Equal(2, Regex.Matches(byPatient, "<span>0000001001</span>").Count)
+        Assert.Contains("scrolltbl();", byPatient)
+        Dim dayWithoutBookings As String = page.AsyncPostBack("btnSearch", New Dictionary(Of String, String) From {
             {"__EVENTTARGET", "btnSearch"}, {"hidDate", "01/01/2001"}})
-        Assert.Contains("No results found..", answer)
-        Assert.DoesNotContain("spnstatus", answer)
+        Assert.Contains("No results found..", dayWithoutBookings)
+        Assert.DoesNotContain("spnstatus", dayWithoutBookings)
     End Sub
 
     <Fact>

@@ -20,7 +20,7 @@ Namespace Cylaza.Mediware.CAS.Core
             Return Date.TryParseExact(text, format, CultureInfo.InvariantCulture, DateTimeStyles.None, value)
         End Function
 
-        Public Sub AddToLogFile(message As String, ex As Exception, userCode As String, formCode As String)
+        Public Sub AddToLogFile(message As String, ex As Exception, info1 As String, info2 As String)
             Dim path As String = Hosting.HostingEnvironment.MapPath(ConfigurationManager.AppSettings("LogFile"))
             Directory.CreateDirectory(System.IO.Path.GetDirectoryName(path))
             File.AppendAllText(path, Date.Now.ToString("dd/MM/yyyy HH:mm:ss", CultureInfo.InvariantCulture) & " " & message & Environment.NewLine & ex.ToString() & Environment.NewLine)
