@@ -1,6 +1,6 @@
 ' The running page over HTTP, as a browser uses it: the sign-in stand-in, cookies, postback fields and page methods.
 Public Class Site
-    Public Shared ReadOnly BaseUrl As String = If(Environment.GetEnvironmentVariable("EMR_URL"), "http://127.0.0.1:8080")
+    Public Shared ReadOnly BaseUrl As String = "http://127.0.0.1:" & If(Environment.GetEnvironmentVariable("PORT"), "8080")
     Public Const PagePath As String = "/EMR/PostponeSurgerySchedule.aspx"
 
     Public ReadOnly Client As HttpClient
