@@ -1,6 +1,3 @@
-Imports System.IO
-Imports System.Web
-
 Namespace Cylaza.Mediware.CAS.Core
     Public Class GenFunction
 

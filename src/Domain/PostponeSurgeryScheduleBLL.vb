@@ -1,5 +1,3 @@
-Imports System.Text
-
 Namespace Cylaza.Mediware.CAS.Domain
     Public Class PostponeSurgeryScheduleBLL
 
