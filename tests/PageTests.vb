@@ -100,7 +100,9 @@ Public Class PageTests
         Dim button As String = Site.PostponeButtons(answer).Single(Function(b) Site.Attribute(b, "data-slno") = "5")
         Assert.Equal("patient's fever", Site.Attribute(button, "data-rmks"))
         Assert.Equal("20/12/2026 07:00 PM", Site.Attribute(button, "data-date"))
-        Assert.Contains(">POR</span>", answer.Substring(0, answer.IndexOf(button)).Substring(answer.LastIndexOf("<tr", answer.IndexOf(button))))
+        Dim buttonAt As Integer = answer.IndexOf(button)
+        Dim rowAt As Integer = answer.LastIndexOf("<tr", buttonAt)
+        Assert.Contains(">POR</span>", answer.Substring(rowAt, buttonAt - rowAt))
     End Sub
 
     <Fact>
