@@ -30,10 +30,10 @@ CREATE TABLE notes_form (
 
 INSERT INTO hospital VALUES ('St. Mary General Hospital', '12 Hill Road', 'Park Street', 'Springfield', 'PIN 600001',
     'Ph: 044 2345 6789', 'www.stmary.example', 'info@stmary.example');
-INSERT INTO patient VALUES ('0000001001', 'JOHN MATHEW'), ('0000001002', 'ANNA GEORGE'), ('0000001003', 'RAHUL NAIR'),
+INSERT INTO patient VALUES ('0000001001', 'JOHN MATHEW'), ('0000001002', 'ANNA GEORGE'), ('0000001003', 'RAHUL D''SOUZA'),
     ('0000001004', 'MARY THOMAS'), ('0000001005', 'SARA JOSEPH');
 INSERT INTO theatre VALUES ('TH1', 'Main Theatre'), ('TH2', 'Minor Theatre');
-INSERT INTO surgery VALUES ('S01', 'Appendectomy'), ('S02', 'Cataract Extraction'), ('S03', 'Knee Arthroscopy'), ('S04', 'Hernia Repair');
+INSERT INTO surgery VALUES ('S01', 'Appendectomy'), ('S02', 'Cataract Extraction'), ('S03', 'Baker''s Cyst Excision'), ('S04', 'Hernia Repair');
 INSERT INTO theatre_booking (ho_code, outlet_code, pt_no, ip_no, pat_type, thc_code, src_code, surgeon_code,
                              tbd_date, tbd_enddate, tbc_status, psc_remarks, psd_reqdate) VALUES
     ('HO1', 'OUT1', '0000001001', 'IP0001', 'I', 'TH1', 'S01', 'DR01', current_date + time '09:00', current_date + time '10:30', 'BKD', NULL, NULL),

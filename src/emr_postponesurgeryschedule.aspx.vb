@@ -44,7 +44,7 @@ Partial Public Class EMR_PostponeSurgerySchedule
         Public Ptipno As String
     End Class
 
-    <WebMethod()>
+    <WebMethod(EnableSession:=True)>
     Public Shared Function loadPatdetails(paramData As Dictionary(Of String, String)) As Patient 'for Postpone pat details
 
         Dim PStartBLL As New PostponeSurgeryScheduleBLL()
@@ -55,6 +55,8 @@ Partial Public Class EMR_PostponeSurgerySchedule
         Dim _genFun As GenFunction
 
         Try
+            _genFun = New GenFunction
+            _genFun.CheckSession()
             strptno = objPtNumBll.PatientNumberConvert(paramData("ptno"))
             dtpat = PStartBLL.LoadPatDetails(strptno)
             pDetails.Ptno = strptno
@@ -72,12 +74,13 @@ Partial Public Class EMR_PostponeSurgerySchedule
         End Try
     End Function
 
-    <WebMethod()>
+    <WebMethod(EnableSession:=True)>
     Public Shared Function PostponePreponeSurg(paramData As Dictionary(Of String, String)) As String
         Dim _updFormBLL As New PostponeSurgeryScheduleBLL()
         Dim isSaved As Boolean = False
         Dim _genFun As New GenFunction
         Try
+            _genFun.CheckSession()
             Dim strptno As String = ""
             Dim strRemarks As String = ""
             Dim slno As String = ""

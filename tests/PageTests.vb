@@ -18,6 +18,8 @@ Public Class PageTests
         Assert.Equal({"1", "2", "3"}, buttons.Select(Function(b) Site.Attribute(b, "data-slno")))
         Assert.Equal("Awaiting lab report", Site.Attribute(buttons(2), "data-rmks"))
         Assert.Contains("var Module = 'OT';", html)
+        Assert.Contains("title='RAHUL D&#39;SOUZA'>RAHUL D&#39;SOUZA</span>", html)
+        Assert.Contains("title='Baker&#39;s Cyst Excision'>Baker&#39;s Cyst Excision</span>", html)
     End Sub
 
     <Fact>
@@ -63,8 +65,10 @@ Public Class PageTests
 
     <Fact>
     Public Sub LoadPatdetails_AnswersTheConvertedNumberAndName()
-        Assert.Contains("""Ptno"":""0000001002"",""Ptname"":""ANNA GEORGE""", Site.PageMethod("loadPatdetails", "{""ptno"":""1002""}"))
-        Assert.Contains("""Ptno"":""0000000999"",""Ptname"":null", Site.PageMethod("loadPatdetails", "{""ptno"":""999""}"))
+        Dim page As Site = Site.SignedIn("DR01", "?Module=OT")
+        Assert.Contains("""Ptno"":""0000001002"",""Ptname"":""ANNA GEORGE""", page.PageMethod("loadPatdetails", "{""ptno"":""1002""}"))
+        Assert.Contains("""Ptno"":""0000000999"",""Ptname"":null", page.PageMethod("loadPatdetails", "{""ptno"":""999""}"))
+        Assert.DoesNotContain("ANNA GEORGE", New Site(followRedirects:=False).PageMethod("loadPatdetails", "{""ptno"":""1002""}"))
     End Sub
 
     <Fact>
@@ -85,7 +89,7 @@ Public Class PageTests
     Public Sub FailedStep_IsWrittenToTheLogFile()
         Dim log As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../web/App_Data/EMR.log")
         Dim before As Integer = If(IO.File.Exists(log), IO.File.ReadAllText(log).Length, 0)
-        Assert.Contains("""Ptno"":null", Site.PageMethod("loadPatdetails", "{}"))
+        Assert.Contains("""Ptno"":null", Site.SignedIn("DR01", "?Module=OT").PageMethod("loadPatdetails", "{}"))
         Dim entry As String = IO.File.ReadAllText(log).Substring(before)
         Assert.Contains("Method : loadPatdetails , Exception: ", entry)
         Assert.Contains("KeyNotFoundException", entry)
@@ -93,8 +97,9 @@ Public Class PageTests
 
     <Fact>
     Public Sub Postpone_RecordsTheRequestThatTheListThenShows()
-        Assert.Equal("{""d"":""Data saved""}", Site.PageMethod("PostponePreponeSurg", "{""slno"":""5"",""Remarks"":"" patient's fever "",""RequestDate"":""20/12/2026 07:00 PM""}"))
+        Assert.DoesNotContain("Data saved", New Site(followRedirects:=False).PageMethod("PostponePreponeSurg", "{""slno"":""5"",""Remarks"":""unsigned"",""RequestDate"":""21/12/2026 07:00 PM""}"))
         Dim page As Site = Site.SignedIn("DR01", "?Module=OT")
+        Assert.Equal("{""d"":""Data saved""}", page.PageMethod("PostponePreponeSurg", "{""slno"":""5"",""Remarks"":"" patient's fever "",""RequestDate"":""20/12/2026 07:00 PM""}"))
         Dim answer As String = page.AsyncPostBack("btnSearch", New Dictionary(Of String, String) From {
             {"__EVENTTARGET", "btnSearch"}, {"txtPatientID", "0000001001"}, {"chkDate", Nothing}, {"hidDate", ""}})
         Dim button As String = Site.PostponeButtons(answer).Single(Function(b) Site.Attribute(b, "data-slno") = "5")
@@ -107,6 +112,6 @@ Public Class PageTests
 
     <Fact>
     Public Sub Postpone_UnknownBooking_AnswersEmpty()
-        Assert.Equal("{""d"":""""}", Site.PageMethod("PostponePreponeSurg", "{""slno"":""99999"",""Remarks"":""x"",""RequestDate"":""20/12/2026 07:00 PM""}"))
+        Assert.Equal("{""d"":""""}", Site.SignedIn("DR01", "?Module=OT").PageMethod("PostponePreponeSurg", "{""slno"":""99999"",""Remarks"":""x"",""RequestDate"":""20/12/2026 07:00 PM""}"))
     End Sub
 End Class

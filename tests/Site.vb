@@ -45,12 +45,10 @@ Public Class Site
         Return If(found.Success, WebUtility.HtmlDecode(found.Groups(1).Value), Nothing)
     End Function
 
-    ' Calls a page method with {"paramData": ...} and answers the JSON that it returns.
-    Public Shared Function PageMethod(method As String, paramDataJson As String) As String
-        Using client As New HttpClient
-            Dim content As New StringContent("{""paramData"":" & paramDataJson & "}", Text.Encoding.UTF8, "application/json")
-            Return client.PostAsync(BaseUrl & PagePath & "/" & method, content).Result.Content.ReadAsStringAsync().Result
-        End Using
+    ' Calls a page method with {"paramData": ...} in this browser's session and answers what it returns.
+    Public Function PageMethod(method As String, paramDataJson As String) As String
+        Dim content As New StringContent("{""paramData"":" & paramDataJson & "}", Text.Encoding.UTF8, "application/json")
+        Return Client.PostAsync(BaseUrl & PagePath & "/" & method, content).Result.Content.ReadAsStringAsync().Result
     End Function
 
     ' The Postpone buttons of a list, each with its data attributes.

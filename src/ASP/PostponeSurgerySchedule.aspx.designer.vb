@@ -560,8 +560,8 @@ Namespace ASP
         Public Sub __DataBind__control32(ByVal sender As Object, ByVal e As EventArgs)
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
             Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
-            target.SetDataBoundString(0, Convert.ToString(Me.Eval("PTC_PTFULLNAME"), CultureInfo.CurrentCulture))
-            target.SetDataBoundString(1, Convert.ToString(Me.Eval("PTC_PTFULLNAME"), CultureInfo.CurrentCulture))
+            target.SetDataBoundString(0, HttpUtility.HtmlEncode(Convert.ToString(Me.Eval("PTC_PTFULLNAME"), CultureInfo.CurrentCulture)))
+            target.SetDataBoundString(1, HttpUtility.HtmlEncode(Convert.ToString(Me.Eval("PTC_PTFULLNAME"), CultureInfo.CurrentCulture)))
         End Sub
 
         <System.Diagnostics.DebuggerNonUserCode()>
@@ -717,8 +717,8 @@ Namespace ASP
         Public Sub __DataBind__control47(ByVal sender As Object, ByVal e As EventArgs)
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
             Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
-            target.SetDataBoundString(0, Convert.ToString(Me.Eval("SRC_DESC"), CultureInfo.CurrentCulture))
-            target.SetDataBoundString(1, Convert.ToString(Me.Eval("SRC_DESC"), CultureInfo.CurrentCulture))
+            target.SetDataBoundString(0, HttpUtility.HtmlEncode(Convert.ToString(Me.Eval("SRC_DESC"), CultureInfo.CurrentCulture)))
+            target.SetDataBoundString(1, HttpUtility.HtmlEncode(Convert.ToString(Me.Eval("SRC_DESC"), CultureInfo.CurrentCulture)))
         End Sub
 
         <System.Diagnostics.DebuggerNonUserCode()>
