@@ -89,7 +89,7 @@ Partial Public Class EMR_PostponeSurgerySchedule
             strRemarks = paramData("Remarks").Trim()
 
             Dim pDate As Date = New Date()
-            _genFun.ConvertToDate(paramData("RequestDate"), pDate, "dd/MM/yyyy hh:mm tt")
+            If _genFun.ConvertToDate(paramData("RequestDate"), pDate, "dd/MM/yyyy hh:mm tt") = False Then Return ""
 
             isSaved = _updFormBLL.PostponePreponeSurgSchedule(strptno, strRemarks, pDate)
 

@@ -111,7 +111,9 @@ Public Class PageTests
     End Sub
 
     <Fact>
-    Public Sub Postpone_UnknownBooking_AnswersEmpty()
-        Assert.Equal("{""d"":""""}", Site.SignedIn("DR01", "?Module=OT").PageMethod("PostponePreponeSurg", "{""slno"":""99999"",""Remarks"":""x"",""RequestDate"":""20/12/2026 07:00 PM""}"))
+    Public Sub Postpone_UnknownBookingOrNoDate_AnswersEmpty()
+        Dim page As Site = Site.SignedIn("DR01", "?Module=OT")
+        Assert.Equal("{""d"":""""}", page.PageMethod("PostponePreponeSurg", "{""slno"":""99999"",""Remarks"":""x"",""RequestDate"":""20/12/2026 07:00 PM""}"))
+        Assert.Equal("{""d"":""""}", page.PageMethod("PostponePreponeSurg", "{""slno"":""4"",""Remarks"":""x"",""RequestDate"":""""}"))
     End Sub
 End Class
