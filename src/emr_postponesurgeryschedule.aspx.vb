@@ -52,10 +52,9 @@ Partial Public Class EMR_PostponeSurgerySchedule
         Dim strptno As String = ""
         Dim pDetails As New Patient
         Dim objPtNumBll As New PatientBLL
-        Dim _genFun As GenFunction
+        Dim _genFun As New GenFunction
 
         Try
-            _genFun = New GenFunction
             _genFun.CheckSession()
             strptno = objPtNumBll.PatientNumberConvert(paramData("ptno"))
             dtpat = PStartBLL.LoadPatDetails(strptno)
