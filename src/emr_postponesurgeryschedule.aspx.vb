@@ -147,7 +147,6 @@ Partial Public Class EMR_PostponeSurgerySchedule
     End Sub
 
     Private Sub LoadHospitalInfo()
-        Dim HospitalLoad As Criteria = New Criteria
         Dim _updHospitalBLL As HospitalBLL = New HospitalBLL
         Dim dt As DataTable
         dt = _updHospitalBLL.RetrieveAsDt

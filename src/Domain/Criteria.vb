@@ -1,4 +1,0 @@
-Namespace Cylaza.Mediware.CAS.Domain
-    Public Class Criteria
-    End Class
-End Namespace
