@@ -80,17 +80,16 @@ Partial Public Class EMR_PostponeSurgerySchedule
         Dim _genFun As New GenFunction
         Try
             _genFun.CheckSession()
-            Dim strptno As String = ""
             Dim strRemarks As String = ""
             Dim slno As String = ""
 
-            strptno = paramData("slno").Trim()
+            slno = paramData("slno").Trim()
             strRemarks = paramData("Remarks").Trim()
 
             Dim pDate As Date = New Date()
             If _genFun.ConvertToDate(paramData("RequestDate"), pDate, "dd/MM/yyyy hh:mm tt") = False Then Return ""
 
-            isSaved = _updFormBLL.PostponePreponeSurgSchedule(strptno, strRemarks, pDate)
+            isSaved = _updFormBLL.PostponePreponeSurgSchedule(slno, strRemarks, pDate)
 
 
             If isSaved = True Then
