@@ -66,7 +66,6 @@ Partial Public Class EMR_PostponeSurgerySchedule
             End If
             Return pDetails
         Catch ex As Exception
-            _genFun = New GenFunction
             _genFun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
 
             Return pDetails
@@ -98,7 +97,6 @@ Partial Public Class EMR_PostponeSurgerySchedule
                 Return ""
             End If
         Catch ex As Exception
-            _genFun = New GenFunction
             _genFun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
             Return ""
 
@@ -140,7 +138,6 @@ Partial Public Class EMR_PostponeSurgerySchedule
             End If
 
         Catch ex As Exception
-            Dim _genFun As New GenFunction
             _genFun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
@@ -210,7 +207,6 @@ Partial Public Class EMR_PostponeSurgerySchedule
             RunScript("DrawDatePicker();")
             RunScript("DrawDatePicker();", True)
         Catch ex As Exception
-            Dim _genFun As New GenFunction
             _genFun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
@@ -247,7 +243,6 @@ Partial Public Class EMR_PostponeSurgerySchedule
                 LoadSurgeryList()
             End If
         Catch ex As Exception
-            Dim _genFun As New GenFunction
             _genFun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
@@ -264,7 +259,6 @@ Partial Public Class EMR_PostponeSurgerySchedule
                 End If
             End If
         Catch ex As Exception
-            Dim _genFun As New GenFunction
             _genFun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
@@ -295,7 +289,6 @@ Partial Public Class EMR_PostponeSurgerySchedule
             End If
             RunScript("OpnSurgNotes('" + HttpUtility.JavaScriptStringEncode(url) + "');")
         Catch ex As Exception
-            Dim _genFun As New GenFunction
             _genFun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
