@@ -165,27 +165,27 @@ Partial Public Class EMR_PostponeSurgerySchedule
 
     Private Sub LoadSurgeryList()
         Try
-            Dim FirstLoad As New DateTime
+            Dim scheduledDate As New DateTime
             Dim strptNo As String = ""
             Dim strPtname As String = ""
             Dim hoCode As String = HttpContext.Current.Session("HoCode")
             Dim outletCode As String = HttpContext.Current.Session("OutletCode")
             Dim userCode As String = HttpContext.Current.Session("UserCode")
-            Dim strSQL As New StringBuilder
+            Dim noResultsHtml As New StringBuilder
             Dim dt As New DataTable
 
-            If _genFun.ConvertToDate(hidDate.Value, FirstLoad, "dd/MM/yyyy") = False Then
-                FirstLoad = Nothing
+            If _genFun.ConvertToDate(hidDate.Value, scheduledDate, "dd/MM/yyyy") = False Then
+                scheduledDate = Nothing
             Else
-                _genFun.ConvertToDate(hidDate.Value, FirstLoad, "dd/MM/yyyy")
+                _genFun.ConvertToDate(hidDate.Value, scheduledDate, "dd/MM/yyyy")
             End If
             strptNo = txtPatientID.Value
             strPtname = txtPatientName.Value
 
             If Request("Module") = "WE" OrElse Request("Module") = "TH" Then
-                dt = New PostponeSurgeryScheduleBLL().GetAppointmentDetails(outletCode, hoCode, FirstLoad, strptNo, strPtname, "", userCode)
+                dt = New PostponeSurgeryScheduleBLL().GetAppointmentDetails(outletCode, hoCode, scheduledDate, strptNo, strPtname, "", userCode)
             Else
-                dt = New PostponeSurgeryScheduleBLL().GetAppointmentDetails(outletCode, hoCode, FirstLoad, strptNo, strPtname, Request("FormCode"), "")
+                dt = New PostponeSurgeryScheduleBLL().GetAppointmentDetails(outletCode, hoCode, scheduledDate, strptNo, strPtname, Request("FormCode"), "")
             End If
 
             If dt.Rows.Count > 0 Then
@@ -194,8 +194,8 @@ Partial Public Class EMR_PostponeSurgerySchedule
                 RunScript("scrolltbl();")
                 RunScript("scrolltbl();", True)
             Else
-                strSQL.AppendLine("<div style='text-align:center;' class='cssNoContent'>No results found..</div>")
-                SurgeryList.EmptyDataText = strSQL.ToString
+                noResultsHtml.AppendLine("<div style='text-align:center;' class='cssNoContent'>No results found..</div>")
+                SurgeryList.EmptyDataText = noResultsHtml.ToString
                 SurgeryList.DataSource = dt
                 SurgeryList.DataBind()
                 RunScript("scrolltbl();", True)
@@ -214,11 +214,11 @@ Partial Public Class EMR_PostponeSurgerySchedule
 
     Protected Sub btnSearch_ServerClick(sender As Object, e As EventArgs) Handles btnSearch.ServerClick
         Try
-            Dim strSQL As New StringBuilder
+            Dim noResultsHtml As New StringBuilder
             Dim _objPtNumBll As New PatientBLL
             RunScript("CheckDate();")
-            strSQL.AppendLine("<div style='text-align:center;'>No results found..</div>")
-            SurgeryList.EmptyDataText = strSQL.ToString
+            noResultsHtml.AppendLine("<div style='text-align:center;'>No results found..</div>")
+            SurgeryList.EmptyDataText = noResultsHtml.ToString
             SurgeryList.DataBind()
             If txtPatientID.Value = "" Then
                 txtPatientName.Value = ""
