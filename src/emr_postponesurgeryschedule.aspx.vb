@@ -47,7 +47,7 @@ Partial Public Class EMR_PostponeSurgerySchedule
     <WebMethod(EnableSession:=True)>
     Public Shared Function loadPatdetails(paramData As Dictionary(Of String, String)) As Patient 'for Postpone pat details
 
-        Dim PStartBLL As New PostponeSurgeryScheduleBLL()
+        Dim objScheduleBll As New PostponeSurgeryScheduleBLL()
         Dim dtpat As New DataTable
         Dim strptno As String = ""
         Dim pDetails As New Patient
@@ -57,7 +57,7 @@ Partial Public Class EMR_PostponeSurgerySchedule
         Try
             _genFun.CheckSession()
             strptno = objPtNumBll.PatientNumberConvert(paramData("ptno"))
-            dtpat = PStartBLL.LoadPatDetails(strptno)
+            dtpat = objScheduleBll.LoadPatDetails(strptno)
             pDetails.Ptno = strptno
 
             If dtpat.Rows.Count > 0 Then
@@ -267,24 +267,24 @@ Partial Public Class EMR_PostponeSurgerySchedule
         Try
             Dim rowindex As Integer = Convert.ToInt32(e.CommandArgument)
             Dim ptNo As String = DirectCast(SurgeryList.Rows(rowindex).FindControl("hidptNo"), HtmlInputHidden).Value
-            Dim intIpNo As String = DirectCast(SurgeryList.Rows(rowindex).FindControl("hidIpno"), HtmlInputHidden).Value
-            Dim intIcnSlno As String = DirectCast(SurgeryList.Rows(rowindex).FindControl("hidIcnSlno"), HtmlInputHidden).Value
+            Dim ipNo As String = DirectCast(SurgeryList.Rows(rowindex).FindControl("hidIpno"), HtmlInputHidden).Value
+            Dim icnSlno As String = DirectCast(SurgeryList.Rows(rowindex).FindControl("hidIcnSlno"), HtmlInputHidden).Value
             Dim Type As String = DirectCast(SurgeryList.Rows(rowindex).FindControl("ptType"), HtmlInputHidden).Value
             Dim Slno As String = DirectCast(SurgeryList.Rows(rowindex).FindControl("tbSlno"), HtmlInputHidden).Value
             Dim url As String
 
             If Type = "O" Then
-                If intIcnSlno = "0" Then
-                    url = "../DynSave.aspx?FormCode=" & Request("FormCode") & "&Cmodule=" & Request("Module") & "&Pt_No=" & ptNo & "&VisitNo=" & intIpNo & "&tbSlno=" & Slno & ""
+                If icnSlno = "0" Then
+                    url = "../DynSave.aspx?FormCode=" & Request("FormCode") & "&Cmodule=" & Request("Module") & "&Pt_No=" & ptNo & "&VisitNo=" & ipNo & "&tbSlno=" & Slno & ""
                 Else
-                    url = "../DynSave.aspx?FormCode=" & Request("FormCode") & "&Cmodule=" & Request("Module") & "&Pt_No=" & ptNo & "&VisitNo=" & intIpNo & "&serial=" & intIcnSlno & "&tbSlno=" & Slno & ""
+                    url = "../DynSave.aspx?FormCode=" & Request("FormCode") & "&Cmodule=" & Request("Module") & "&Pt_No=" & ptNo & "&VisitNo=" & ipNo & "&serial=" & icnSlno & "&tbSlno=" & Slno & ""
                 End If
 
             Else
-                If intIcnSlno = "0" Then
-                    url = "../DynSave.aspx?FormCode=" & Request("FormCode") & "&Cmodule=" & Request("Module") & "&Pt_No=" & ptNo & "&IpNo=" & intIpNo & "&tbSlno=" & Slno & ""
+                If icnSlno = "0" Then
+                    url = "../DynSave.aspx?FormCode=" & Request("FormCode") & "&Cmodule=" & Request("Module") & "&Pt_No=" & ptNo & "&IpNo=" & ipNo & "&tbSlno=" & Slno & ""
                 Else
-                    url = "../DynSave.aspx?FormCode=" & Request("FormCode") & "&Cmodule=" & Request("Module") & "&Pt_No=" & ptNo & "&IpNo=" & intIpNo & "&serial=" & intIcnSlno & "&tbSlno=" & Slno & ""
+                    url = "../DynSave.aspx?FormCode=" & Request("FormCode") & "&Cmodule=" & Request("Module") & "&Pt_No=" & ptNo & "&IpNo=" & ipNo & "&serial=" & icnSlno & "&tbSlno=" & Slno & ""
                 End If
             End If
             RunScript("OpnSurgNotes('" + HttpUtility.JavaScriptStringEncode(url) + "');")
