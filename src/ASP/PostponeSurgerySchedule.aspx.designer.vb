@@ -527,7 +527,6 @@ Namespace ASP
 
         Public Sub __DataBind__control29(ByVal sender As Object, ByVal e As EventArgs)
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-            Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
             target.SetDataBoundString(0, Convert.ToString(Me.Eval("PT_NO"), CultureInfo.CurrentCulture))
         End Sub
 
@@ -559,7 +558,6 @@ Namespace ASP
 
         Public Sub __DataBind__control32(ByVal sender As Object, ByVal e As EventArgs)
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-            Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
             target.SetDataBoundString(0, HttpUtility.HtmlEncode(Convert.ToString(Me.Eval("PTC_PTFULLNAME"), CultureInfo.CurrentCulture)))
             target.SetDataBoundString(1, HttpUtility.HtmlEncode(Convert.ToString(Me.Eval("PTC_PTFULLNAME"), CultureInfo.CurrentCulture)))
         End Sub
@@ -591,7 +589,6 @@ Namespace ASP
 
         Public Sub __DataBind__control35(ByVal sender As Object, ByVal e As EventArgs)
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-            Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
             target.SetDataBoundString(0, Convert.ToString(Me.Eval("THC_DESC"), CultureInfo.CurrentCulture))
         End Sub
 
@@ -622,7 +619,6 @@ Namespace ASP
 
         Public Sub __DataBind__control38(ByVal sender As Object, ByVal e As EventArgs)
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-            Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
             target.SetDataBoundString(0, Convert.ToString(Me.Eval("TBD_DATE"), CultureInfo.CurrentCulture))
         End Sub
 
@@ -653,7 +649,6 @@ Namespace ASP
 
         Public Sub __DataBind__control41(ByVal sender As Object, ByVal e As EventArgs)
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-            Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
             target.SetDataBoundString(0, Convert.ToString(Me.Eval("TBD_ENDDATE"), CultureInfo.CurrentCulture))
         End Sub
 
@@ -684,7 +679,6 @@ Namespace ASP
 
         Public Sub __DataBind__control44(ByVal sender As Object, ByVal e As EventArgs)
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-            Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
             target.SetDataBoundString(0, Convert.ToString(Me.Eval("THN_HOURS"), CultureInfo.CurrentCulture))
         End Sub
 
@@ -716,7 +710,6 @@ Namespace ASP
 
         Public Sub __DataBind__control47(ByVal sender As Object, ByVal e As EventArgs)
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-            Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
             target.SetDataBoundString(0, HttpUtility.HtmlEncode(Convert.ToString(Me.Eval("SRC_DESC"), CultureInfo.CurrentCulture)))
             target.SetDataBoundString(1, HttpUtility.HtmlEncode(Convert.ToString(Me.Eval("SRC_DESC"), CultureInfo.CurrentCulture)))
         End Sub
@@ -748,7 +741,6 @@ Namespace ASP
 
         Public Sub __DataBind__control50(ByVal sender As Object, ByVal e As EventArgs)
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-            Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
             target.SetDataBoundString(0, Convert.ToString(Me.Eval("TBC_STATUS"), CultureInfo.CurrentCulture))
         End Sub
 
@@ -764,7 +756,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control51(ByVal sender As Object, ByVal e As EventArgs)
             Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
-            Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
             target.Value = Convert.ToString(Me.Eval("TBC_STATUS"), CultureInfo.CurrentCulture)
         End Sub
 
@@ -800,7 +791,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control54(ByVal sender As Object, ByVal e As EventArgs)
             Dim target As HtmlInputButton = CType(sender, HtmlInputButton)
-            Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
             CType(target, IAttributeAccessor).SetAttribute("data-ptno", Convert.ToString(Me.Eval("PT_NO"), CultureInfo.CurrentCulture))
             CType(target, IAttributeAccessor).SetAttribute("data-ptname", Convert.ToString(Me.Eval("PTC_PTFULLNAME"), CultureInfo.CurrentCulture))
             CType(target, IAttributeAccessor).SetAttribute("data-slno", Convert.ToString(Me.Eval("TB_SLNO"), CultureInfo.CurrentCulture))
@@ -856,7 +846,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control58(ByVal sender As Object, ByVal e As EventArgs)
             Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
-            Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
             target.Value = Convert.ToString(Me.Eval("PT_NO"), CultureInfo.CurrentCulture)
         End Sub
 
@@ -872,7 +861,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control59(ByVal sender As Object, ByVal e As EventArgs)
             Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
-            Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
             target.Value = Convert.ToString(Me.Eval("IP_NO"), CultureInfo.CurrentCulture)
         End Sub
 
@@ -888,7 +876,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control60(ByVal sender As Object, ByVal e As EventArgs)
             Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
-            Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
             target.Value = Convert.ToString(Me.Eval("ICN_SLNO"), CultureInfo.CurrentCulture)
         End Sub
 
@@ -904,7 +891,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control61(ByVal sender As Object, ByVal e As EventArgs)
             Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
-            Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
             target.Value = Convert.ToString(Me.Eval("PAT_TYPE"), CultureInfo.CurrentCulture)
         End Sub
 
@@ -920,7 +906,6 @@ Namespace ASP
 
         Public Sub __DataBinding__control62(ByVal sender As Object, ByVal e As EventArgs)
             Dim target As HtmlInputHidden = CType(sender, HtmlInputHidden)
-            Dim container As IDataItemContainer = CType(target.BindingContainer, IDataItemContainer)
             target.Value = Convert.ToString(Me.Eval("TB_SLNO"), CultureInfo.CurrentCulture)
         End Sub
 
